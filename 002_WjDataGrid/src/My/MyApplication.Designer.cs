@@ -1,0 +1,15 @@
+using Microsoft.VisualBasic.ApplicationServices;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Windows.Forms;
+namespace WjDataGrid.My
+{
+	[GeneratedCode("MyTemplate", "11.0.0.0")]
+	[EditorBrowsable(EditorBrowsableState.Never)]
+	internal class MyApplication : ApplicationBase
+	{
+		public MyApplication()
+		{
+		}
+	}
+}

@@ -1,0 +1,16 @@
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+namespace WjDataGrid.My
+{
+	[GeneratedCode("MyTemplate", "11.0.0.0")]
+	[EditorBrowsable(EditorBrowsableState.Never)]
+	internal class MyComputer : Microsoft.VisualBasic.Devices.Computer
+	{
+		[DebuggerHidden()]
+		[EditorBrowsable(EditorBrowsableState.Never)]
+		public MyComputer() : base()
+		{
+		}
+	}
+}
