@@ -37,6 +37,7 @@ static class Program
 		{
 			if (e.KeyCode == Keys.F16 && list.SelectedItem != null)
 			{
+				grid.EndEdit(style.GridColumnStyles[1], grid.CurrentRowIndex, true);
 				grid[grid.CurrentCell] = list.SelectedItem;
 				grid.Focus();
 			}
