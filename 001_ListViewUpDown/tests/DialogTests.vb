@@ -21,13 +21,21 @@ Public Class DialogTests
         Return dlg.Controls.Find(name, True)(0)
     End Function
 
-    ' Opens the dialog modally with LV set, as the example does, and runs the user's steps in it.
-    Private Shared Sub ShowModal(lv As ListView, steps As Action(Of ListViewUpDown.dialog))
+    ' Opens the dialog modally with LV set, as the example does, runs the user's steps in it, and
+    ' tells whether they left it open; it is closed in any case.
+    Private Shared Function LeftOpen(lv As ListView, steps As Action(Of ListViewUpDown.dialog)) As Boolean
         Dim dlg As New ListViewUpDown.dialog()
+        Dim closing, open As Boolean
         dlg.LV = lv
-        AddHandler dlg.Shown, Sub() steps(dlg)
+        AddHandler dlg.FormClosing, Sub() closing = True
+        AddHandler dlg.Shown, Sub()
+                                  steps(dlg)
+                                  open = Not closing
+                                  dlg.Close()
+                              End Sub
         dlg.ShowDialog(lv.FindForm())
-    End Sub
+        Return open
+    End Function
 
     Private Shared Function Texts(item As ListViewItem) As String()
         Return item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()
@@ -36,12 +44,12 @@ Public Class DialogTests
     <Fact>
     Public Sub ConfirmWritesTheThreeValuesIntoTheSelectedRow()
         Dim lv = NewList()
-        ShowModal(lv, Sub(dlg)
+        Assert.False(LeftOpen(lv, Sub(dlg)
                           Ctl(dlg, "TxtShowName").Text = "Amount"
                           CType(Ctl(dlg, "CmbExp"), ComboBox).SelectedItem = "Count"
                           Ctl(dlg, "TxtTotleName").Text = "Items"
                           CType(Ctl(dlg, "BtnConfirm"), Button).PerformClick()
-                      End Sub)
+                      End Sub))
         Assert.Equal({"Qty", "Amount", "Count", "Items"}, Texts(lv.Items(0)))
         Assert.Equal({"Price", "Price", "Sum", "Total"}, Texts(lv.Items(1)))
     End Sub
@@ -49,17 +57,17 @@ Public Class DialogTests
     <Fact>
     Public Sub DeleteRemovesTheSelectedRow()
         Dim lv = NewList()
-        ShowModal(lv, Sub(dlg) CType(Ctl(dlg, "BtnDel"), Button).PerformClick())
+        Assert.False(LeftOpen(lv, Sub(dlg) CType(Ctl(dlg, "BtnDel"), Button).PerformClick()))
         Assert.Equal("Price", lv.Items.Cast(Of ListViewItem)().Single().Text)
     End Sub
 
     <Fact>
     Public Sub CancelLeavesTheListUnchanged()
         Dim lv = NewList()
-        ShowModal(lv, Sub(dlg)
+        Assert.False(LeftOpen(lv, Sub(dlg)
                           Ctl(dlg, "TxtShowName").Text = "Amount"
                           CType(Ctl(dlg, "BtnCancel"), Button).PerformClick()
-                      End Sub)
+                      End Sub))
         Assert.Equal({"Qty", "Quantity", "Sum", "Total"}, Texts(lv.Items(0)))
         Assert.Equal(2, lv.Items.Count)
     End Sub
@@ -68,15 +76,11 @@ Public Class DialogTests
     Public Sub ConfirmAndDeleteWithNoSelectedRowKeepTheDialogOpen()
         Dim lv = NewList()
         lv.Items(0).Selected = False
-        Dim stillOpen As Boolean
-        ShowModal(lv, Sub(dlg)
+        Assert.True(LeftOpen(lv, Sub(dlg)
                           Ctl(dlg, "TxtShowName").Text = "Amount"
                           CType(Ctl(dlg, "BtnConfirm"), Button).PerformClick()
                           CType(Ctl(dlg, "BtnDel"), Button).PerformClick()
-                          stillOpen = dlg.Visible
-                          dlg.Close()
-                      End Sub)
-        Assert.True(stillOpen)
+                      End Sub))
         Assert.Equal({"Qty", "Quantity", "Sum", "Total"}, Texts(lv.Items(0)))
         Assert.Equal(2, lv.Items.Count)
     End Sub
