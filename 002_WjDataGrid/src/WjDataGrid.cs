@@ -224,7 +224,7 @@ namespace WjDataGrid
 							result = true;
 							return result;
 						}
-					case Keys.RButton | Keys.MButton | Keys.Space | Keys.Shift:
+					case Keys.Up | Keys.Shift:
 						if (ListShow != 0)
 						{
 							if (ListShow == 1 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
@@ -239,7 +239,7 @@ namespace WjDataGrid
 							}
 						}
 						break;
-					case Keys.Back | Keys.Space | Keys.Shift:
+					case Keys.Down | Keys.Shift:
 						if (ListShow != 0)
 						{
 							if (ListShow == -1 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
@@ -254,7 +254,7 @@ namespace WjDataGrid
 							}
 						}
 						break;
-					case Keys.ShiftKey | Keys.Space | Keys.Control:
+					case Keys.D0 | Keys.Control:
 						if (ListShow != 0 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 						{
 							((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Visible = false;
@@ -266,7 +266,7 @@ namespace WjDataGrid
 					case Keys.Tab:
 						LeftOrRight = 1;
 						break;
-					case Keys.LButton | Keys.Back | Keys.Shift:
+					case Keys.Tab | Keys.Shift:
 						LeftOrRight = -1;
 						break;
 					case Keys.Delete:
