@@ -4,7 +4,6 @@ using System.ComponentModel;
 using System.Data;
 
 using System.Diagnostics;
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
 namespace WjDataGrid
@@ -99,7 +98,7 @@ namespace WjDataGrid
 			bool result;
 			// Only key-down messages are handled here; everything else goes straight to the base
 			// class.
-			if (msg.Msg == WM_KEYDOWN | msg.Msg == WM_SYSKEYDOWN)
+			if (msg.Msg == WM_KEYDOWN || msg.Msg == WM_SYSKEYDOWN)
 			{
 				switch (keyData)
 				{
@@ -380,7 +379,7 @@ namespace WjDataGrid
 					}
 					// Returns true whenever the list was visible, even when already at the top, so
 					// the caller treats the key as handled.
-					if ((objListBox?.SelectedIndex ?? 0) > 0)
+					if (objListBox.SelectedIndex > 0)
 					{
 						objListBox.SelectedIndex -= 1;
 					}
@@ -393,7 +392,7 @@ namespace WjDataGrid
 				if (((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 				{
 					objListBox = (ListBox)HshList[CurrentCell.ColumnNumber.ToString()];
-					if ((objListBox?.SelectedIndex ?? 0) > 0)
+					if (objListBox.SelectedIndex > 0)
 					{
 						objListBox.SelectedIndex -= 1;
 					}
@@ -425,9 +424,7 @@ namespace WjDataGrid
 					{
 						objListBox.Focus();
 					}
-					// If the list were null the lifted comparison would be false, so no step is
-					// taken.
-					if ((objListBox?.SelectedIndex ?? 0) < (objListBox?.Items.Count - 1))
+					if (objListBox.SelectedIndex < objListBox.Items.Count - 1)
 					{
 						objListBox.SelectedIndex += 1;
 					}
@@ -440,7 +437,7 @@ namespace WjDataGrid
 				if (((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 				{
 					objListBox = (ListBox)HshList[CurrentCell.ColumnNumber.ToString()];
-					if ((objListBox?.SelectedIndex ?? 0) < (objListBox?.Items.Count - 1))
+					if (objListBox.SelectedIndex < objListBox.Items.Count - 1)
 					{
 						objListBox.SelectedIndex += 1;
 					}
@@ -481,7 +478,7 @@ namespace WjDataGrid
 				if (se.Type == ScrollEventType.SmallIncrement)
 				{
 					seDummy = new ScrollEventArgs(ScrollEventType.LargeIncrement, VertInc);
-					base.GridHScrolled(RuntimeHelpers.GetObjectValue(sender), seDummy);
+					base.GridHScrolled(sender, seDummy);
 					return;
 				}
 			}
@@ -496,7 +493,7 @@ namespace WjDataGrid
 					if (HScrollPos == HorizScrollBar.Value)
 					{
 						seDummy = new ScrollEventArgs(ScrollEventType.LargeDecrement, se.NewValue - VertInc);
-						base.GridHScrolled(RuntimeHelpers.GetObjectValue(sender), seDummy);
+						base.GridHScrolled(sender, seDummy);
 						return;
 					}
 					else
@@ -513,7 +510,7 @@ namespace WjDataGrid
 					if (HScrollPos == HorizScrollBar.Value)
 					{
 						seDummy = new ScrollEventArgs(ScrollEventType.LargeDecrement, se.NewValue - VertInc);
-						base.GridHScrolled(RuntimeHelpers.GetObjectValue(sender), seDummy);
+						base.GridHScrolled(sender, seDummy);
 						return;
 					}
 					else
@@ -528,7 +525,7 @@ namespace WjDataGrid
 						// As on the left, an unmoved small step right is replaced by a large one
 						// at NewValue.
 						seDummy = new ScrollEventArgs(ScrollEventType.LargeIncrement, se.NewValue);
-						base.GridHScrolled(RuntimeHelpers.GetObjectValue(sender), seDummy);
+						base.GridHScrolled(sender, seDummy);
 						return;
 					}
 					else
@@ -538,7 +535,7 @@ namespace WjDataGrid
 				}
 			}
 			// 通常のEventHandlerを呼び出す
-			base.GridHScrolled(RuntimeHelpers.GetObjectValue(sender), se);
+			base.GridHScrolled(sender, se);
 		}
 		private void WjDataGrid_GotFocus(object sender, EventArgs e)
 		{
