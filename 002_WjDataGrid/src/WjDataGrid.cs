@@ -95,7 +95,6 @@ namespace WjDataGrid
 		
 		protected override bool ProcessCmdKey(ref Message msg, Keys keyData)
 		{
-			bool result;
 			// Only key-down messages are handled here; everything else goes straight to the base
 			// class.
 			if (msg.Msg == WM_KEYDOWN || msg.Msg == WM_SYSKEYDOWN)
@@ -119,8 +118,7 @@ namespace WjDataGrid
 							}
 							// Returning true consumes the key, so the grid does not also move to
 							// another row.
-							result = true;
-							return result;
+							return true;
 						}
 						else if (ListShow == -1 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 						{
@@ -134,8 +132,7 @@ namespace WjDataGrid
 								objListBox.SelectedIndex = -1;
 								this.Focus();
 							}
-							result = true;
-							return result;
+							return true;
 						}
 						break;
 					case Keys.Up:
@@ -154,8 +151,7 @@ namespace WjDataGrid
 							{
 								((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).SelectedIndex = 0;
 							}
-							result = true;
-							return result;
+							return true;
 						}
 						else if (ListShow == 1 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 						{
@@ -169,8 +165,7 @@ namespace WjDataGrid
 								objListBox.SelectedIndex = -1;
 								this.Focus();
 							}
-							result = true;
-							return result;
+							return true;
 						}
 						break;
 					case Keys.Right:
@@ -188,16 +183,14 @@ namespace WjDataGrid
 						// next row.
 						if (CurrentCell.ColumnNumber >= GridColStyles.Count - 1)
 						{
-							result = true;
-							return result;
+							return true;
 						}
 						break;
 					case Keys.Left:
 						LeftOrRight = -1;
 						if (CurrentCell.ColumnNumber <= 0)
 						{
-							result = true;
-							return result;
+							return true;
 						}
 						break;
 					case Keys.Return:
@@ -206,22 +199,19 @@ namespace WjDataGrid
 							// Enter inside the list becomes a synthetic key press. It is queued as
 							// input and returns through this method later, not at once.
 							KB.Send(VK_F16);
-							result = true;
-							return result;
+							return true;
 						}
 						else if (KeyEnterMode == 1)
 						{
 							// Enter is replayed as a real Down or Right key, so that key's
 							// handling, including the edge-column stop, applies.
 							KB.Send(VK_DOWN);
-							result = true;
-							return result;
+							return true;
 						}
 						else
 						{
 							KB.Send(VK_RIGHT);
-							result = true;
-							return result;
+							return true;
 						}
 					case Keys.Up | Keys.Shift:
 						if (ListShow != 0)
@@ -229,8 +219,7 @@ namespace WjDataGrid
 							if (ListShow == 1 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 							{
 								KB.Send(VK_F2);
-								result = true;
-								return result;
+								return true;
 							}
 							else
 							{
@@ -244,8 +233,7 @@ namespace WjDataGrid
 							if (ListShow == -1 && ((ListBox)HshList[CurrentCell.ColumnNumber.ToString()]).Focused)
 							{
 								KB.Send(VK_F2);
-								result = true;
-								return result;
+								return true;
 							}
 							else
 							{
@@ -276,8 +264,7 @@ namespace WjDataGrid
 						break;
 				}
 			}
-			result = base.ProcessCmdKey(ref msg, keyData);
-			return result;
+			return base.ProcessCmdKey(ref msg, keyData);
 		}
 		/// <summary>
 		/// 右セル移動
@@ -308,16 +295,12 @@ namespace WjDataGrid
 			
 			colCount = nowColNum + 1;
 			
+			for (i = colCount; i <= startCountNum - 1; i++)
 			{
-				var withBlock = GridColStyles;
-				int loopTo = startCountNum - 1;
-				for (i = colCount; i <= loopTo; i++)
+				if (GridColStyles[i].Width > 0)
 				{
-					if (withBlock[i].Width > 0)
-					{
-						CurrentCell = new DataGridCell(CurrentRowIndex, i);
-						break;
-					}
+					CurrentCell = new DataGridCell(CurrentRowIndex, i);
+					break;
 				}
 			}
 			LeftOrRight = 0;
@@ -340,19 +323,14 @@ namespace WjDataGrid
 			{
 				string TblName = ((DataView)DataSource).Table.TableName;
 				GridColumnStylesCollection GridColStyles = TableStyles[TblName].GridColumnStyles;
-				int startCountNum;
-				startCountNum = GridColStyles.Count;
+				// Scans leftward for the nearest column with width above 0. Zero-width columns
+				// are hidden ones.
+				for (i = nowColNum - 1; i >= 0; i--)
 				{
-					var withBlock = GridColStyles;
-					// Scans leftward for the nearest column with width above 0. Zero-width columns
-					// are hidden ones.
-					for (i = nowColNum - 1; i >= 0; i--)
+					if (GridColStyles[i].Width > 0)
 					{
-						if (withBlock[i].Width > 0)
-						{
-							CurrentCell = new DataGridCell(CurrentRowIndex, i);
-							break;
-						}
+						CurrentCell = new DataGridCell(CurrentRowIndex, i);
+						break;
 					}
 				}
 				
@@ -366,7 +344,6 @@ namespace WjDataGrid
 		/// </summary>
 		public object ControlUp()
 		{
-			object ReturnVal = null;
 			ListBox objListBox;
 			if (ListShow == -1)
 			{
@@ -383,8 +360,7 @@ namespace WjDataGrid
 					{
 						objListBox.SelectedIndex -= 1;
 					}
-					ReturnVal = true;
-					return ReturnVal;
+					return true;
 				}
 			}
 			if (ListShow == 1)
@@ -401,11 +377,11 @@ namespace WjDataGrid
 						// At the top of the list, Up gives focus back to the grid.
 						this.Focus();
 					}
-					ReturnVal = true;
+					return true;
 				}
 			}
 			// null means the call had no effect on the list.
-			return ReturnVal;
+			return null;
 		}
 		
 		/// <summary>
@@ -413,7 +389,6 @@ namespace WjDataGrid
 		/// </summary>
 		public object ControlDown()
 		{
-			object ReturnVal = null;
 			ListBox objListBox;
 			if (ListShow == 1)
 			{
@@ -428,8 +403,7 @@ namespace WjDataGrid
 					{
 						objListBox.SelectedIndex += 1;
 					}
-					ReturnVal = true;
-					return ReturnVal;
+					return true;
 				}
 			}
 			if (ListShow == -1)
@@ -445,10 +419,10 @@ namespace WjDataGrid
 					{
 						this.Focus();
 					}
-					ReturnVal = true;
+					return true;
 				}
 			}
-			return ReturnVal;
+			return null;
 		}
 		/// <summary>
 		/// 列数を得る
