@@ -287,15 +287,15 @@ namespace WjDataGrid
 
 			GridColumnStylesCollection GridColStyles = TableStyles[TblName].GridColumnStyles;
 			
-			int startCountNum;
-			
-			startCountNum = GridColStyles.Count;
-			
 			int colCount;
 			
-			colCount = nowColNum + 1;
+			colCount = GridColStyles.Count;
 			
-			for (i = colCount; i <= startCountNum - 1; i++)
+			int startColNum;
+			
+			startColNum = nowColNum + 1;
+			
+			for (i = startColNum; i <= colCount - 1; i++)
 			{
 				if (GridColStyles[i].Width > 0)
 				{
@@ -442,7 +442,7 @@ namespace WjDataGrid
 			
 			// Fixed step of 80 scroll units, used as the new value for the replacement large
 			// scroll.
-			int VertInc = 80;
+			int HorizInc = 80;
 			ScrollEventArgs seDummy;
 			
 			// At the left edge a small step right is turned into a large step of 80.
@@ -451,7 +451,7 @@ namespace WjDataGrid
 				// 列折り返し実行
 				if (se.Type == ScrollEventType.SmallIncrement)
 				{
-					seDummy = new ScrollEventArgs(ScrollEventType.LargeIncrement, VertInc);
+					seDummy = new ScrollEventArgs(ScrollEventType.LargeIncrement, HorizInc);
 					base.GridHScrolled(sender, seDummy);
 					return;
 				}
@@ -466,7 +466,7 @@ namespace WjDataGrid
 					// NewValue minus 80.
 					if (HScrollPos == HorizScrollBar.Value)
 					{
-						seDummy = new ScrollEventArgs(ScrollEventType.LargeDecrement, se.NewValue - VertInc);
+						seDummy = new ScrollEventArgs(ScrollEventType.LargeDecrement, se.NewValue - HorizInc);
 						base.GridHScrolled(sender, seDummy);
 						return;
 					}
@@ -483,7 +483,7 @@ namespace WjDataGrid
 				{
 					if (HScrollPos == HorizScrollBar.Value)
 					{
-						seDummy = new ScrollEventArgs(ScrollEventType.LargeDecrement, se.NewValue - VertInc);
+						seDummy = new ScrollEventArgs(ScrollEventType.LargeDecrement, se.NewValue - HorizInc);
 						base.GridHScrolled(sender, seDummy);
 						return;
 					}
