@@ -14,7 +14,7 @@ namespace WjDataGrid
 		private static extern void keybd_event(byte bVk, byte bScan, int dwFlags, int dwExtraInfo);
 			
 		[DllImport("kernel32",EntryPoint="GetVersionExA",CharSet=CharSet.Ansi,SetLastError=true,ExactSpelling=true)]
-		private static extern int GetVersionExA(ref KB.OSVERSIONINFO lpVersionInformation);
+		private static extern int GetVersionExA(ref OSVERSIONINFO lpVersionInformation);
         private struct OSVERSIONINFO
         {
             public int dwOSVersionInfoSize;
@@ -88,7 +88,7 @@ namespace WjDataGrid
 		
 		public static int GetOsMajorVersion()
 		{
-			KB.OSVERSIONINFO vi = default(KB.OSVERSIONINFO);
+			OSVERSIONINFO vi = default(OSVERSIONINFO);
 			// The API reads this size field to check the struct layout, so it must be set before
 			// the call.
 			vi.dwOSVersionInfoSize = Marshal.SizeOf(vi);
@@ -101,17 +101,8 @@ namespace WjDataGrid
 		
 		private static bool blnAboveVer4()
 		{
-			bool result;
 			// For example, major version 5 or 6 gives true and 4 gives false.
-			if (GetOsMajorVersion() > 4)
-			{
-				result = true;
-			}
-			else
-			{
-				result = false;
-			}
-			return result;
+			return GetOsMajorVersion() > 4;
 		}
 	}
 }
